@@ -54,7 +54,7 @@ Public Class ucModField : Implements iQSTUserControl
         End If
     End Sub
 
-    Private Sub uctest5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ucModField_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Nothing to show until RunTimeInit has supplied the test.
         If OwnerTest Is Nothing Then Return
         Try
@@ -72,7 +72,7 @@ Public Class ucModField : Implements iQSTUserControl
         Catch ex As Exception
             ExceptionHandler("Load", ex, ErrModID)
         End Try
-    End Sub 'uctest5_Load
+    End Sub 'ucModField_Load
     Public Sub MyActivatE()
         Try
             lblDefaultFieldGain.Text = OwnerTest.BaseFieldGain
