@@ -66,14 +66,14 @@ Public Class ucModField : Implements iQSTUserControl
             lblCurrentFieldGain.Text = OwnerTest.GetFieldGainFromQuasi
             HeadListItemBindingSource.DataSource = OwnerTest.HeadList
 
-            Activate = AddressOf MyActivatE
-            MyActivatE()
+            Activate = AddressOf MyActivate
+            MyActivate()
 
         Catch ex As Exception
             ExceptionHandler("Load", ex, ErrModID)
         End Try
     End Sub 'ucModField_Load
-    Public Sub MyActivatE()
+    Public Sub MyActivate()
         Try
             lblDefaultFieldGain.Text = OwnerTest.BaseFieldGain
 
