@@ -104,10 +104,9 @@ Public Class ucModField : Implements iQSTUserControl
 
     Private Sub grdHeadList_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdHeadList.CellEndEdit
         Dim headnum As Short = qst.QuasiParameters.CurrentHead
-        ' Column 1 is the gain factor column, and the row index is taken to be the head number, so
-        ' row 0 holds head 0. Edits to other heads' factors are only stored; the gain is reapplied
-        ' only for the current head.
-        If e.ColumnIndex = 1 And e.RowIndex = headnum Then
+        ' The row index is taken to be the head number, so row 0 holds head 0. Edits to other heads'
+        ' factors are only stored; the gain is reapplied only for the current head.
+        If e.ColumnIndex = GainFCTRDataGridViewTextBoxColumn.Index And e.RowIndex = headnum Then
             OwnerTest.ChangeGain(headnum)
         End If
     End Sub
