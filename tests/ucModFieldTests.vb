@@ -30,7 +30,7 @@ Public Class ucModFieldTests : Implements IDisposable
 
     Private Sub EditFactor(ByVal row As Integer, ByVal text As String)
         Dim grd As DataGridView = Ctl("grdHeadList")
-        grd.CurrentCell = grd.Rows(row).Cells(1)
+        grd.CurrentCell = grd.Rows(row).Cells("GainFCTRDataGridViewTextBoxColumn")
         grd.BeginEdit(True)
         grd.EditingControl.Text = text
         grd.EndEdit()
